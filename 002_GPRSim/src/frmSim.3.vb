@@ -158,9 +158,10 @@ Partial Public Class frmSim
     End Sub
 	
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
-        ' The frequency is clamped to 200–2000 MHz before the run.
-        If CDbl(txtFreq.Text) < 200 Then txtFreq.Text = 200
-        If CDbl(txtFreq.Text) > 2000 Then txtFreq.Text = 2000
+        ' The frequency is clamped to 200–2000 MHz before the run; StartProgram reports a
+        ' non-numeric one.
+        If IsNumeric(txtFreq.Text) AndAlso CDbl(txtFreq.Text) < 200 Then txtFreq.Text = 200
+        If IsNumeric(txtFreq.Text) AndAlso CDbl(txtFreq.Text) > 2000 Then txtFreq.Text = 2000
         Dim Siem As Double
         Dim i As Integer
         Dim StrVal As String

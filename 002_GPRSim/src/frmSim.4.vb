@@ -107,7 +107,7 @@ Partial Public Class frmSim
             ' Sums samples before Offset into a mean level that shifts the drawn trace.
             Dim shum As Double = 0
             For i = 3 To Offset - 1
-                shum = shum + output(i1)
+                shum = shum + output(i)
             Next i
             Dim sr_shum As Double = shum / (Offset - 4)
             ' The peak is searched only from Offset on, so samples before Offset never set the
@@ -871,7 +871,7 @@ ErrHandler:
 
     
     Private Sub SimulateToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SimulateToolStripMenuItem.Click
-        Call StartProgram()
+        Call Button1_Click(sender, e)
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()

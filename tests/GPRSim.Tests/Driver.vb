@@ -1,9 +1,17 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Opens frmSim as the program does and reads the state that its private code computes.
+''' Opens frmSim as the program does, reads the state that its private code computes and answers
+''' the dialogs that it opens.
 ''' </summary>
 Module Driver
+    Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>
+    ''' The last dialog that Answer closed.
+    ''' </summary>
+    Public Shown As Form
+
     Function Open() As frmSim
         Dim form As New frmSim
         form.Show()
@@ -12,7 +20,7 @@ Module Driver
     End Function
 
     Function Field(ByVal form As frmSim, ByVal name As String) As Object
-        Return GetType(frmSim).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+        Return GetType(frmSim).GetField(name, Hidden).GetValue(form)
     End Function
 
     ''' <summary>
@@ -25,5 +33,49 @@ Module Driver
             If output(i) > output(best) Then best = i
         Next
         Return best
+    End Function
+
+    ''' <summary>
+    ''' How many echoes the last simulation placed in the reflectivity series.
+    ''' </summary>
+    Function Echoes(ByVal form As frmSim) As Integer
+        Return CType(Field(form, "composite"), Double()).Count(Function(v) v <> 0)
+    End Function
+
+    ''' <summary>
+    ''' Raises a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) on a control at x.
+    ''' </summary>
+    Sub Mouse(ByVal control As Control, ByVal name As String, ByVal x As Integer)
+        GetType(Control).GetMethod(name, Hidden).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs action and closes each modal dialog that it opens; returns their texts, a line each:
+    ''' the message of a message box, else the dialog's title.
+    ''' </summary>
+    Function Answer(ByVal action As Action) As String
+        Dim texts As String = ""
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each dialog As Form In Application.OpenForms
+                    If dialog.Modal Then
+                        ' Mono's message box keeps its message in this field.
+                        Dim message = dialog.GetType().GetField("msgbox_text", Hidden)
+                        texts &= If(message Is Nothing, dialog.Text, message.GetValue(dialog)) & vbLf
+                        Shown = dialog
+                        dialog.Close()
+                        Exit For
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return texts
     End Function
 End Module
