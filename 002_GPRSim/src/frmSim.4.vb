@@ -740,10 +740,10 @@ mist:
         Dim imgToPrint As Drawing.Image = Drawing.Image.FromFile(strFilePath)
         Dim lef As Long
         Dim Topper As Long
-        ' Landscape: the printable height is used as the page width. Example: an 850 x 1100 area
-        ' gives an 800 wide, 550 high trace at (100, 150), and the layer table starts at x 900.
-        Topper = PaperSett.PrintableArea.Height
-        lef = PaperSett.PrintableArea.Width
+        ' Landscape page bounds (Mono leaves PrintableArea empty). Example: an 1100 x 850 page gives
+        ' an 800 wide, 550 high trace at (100, 150), and the layer table starts at x 900.
+        Topper = PaperSett.Bounds.Width
+        lef = PaperSett.Bounds.Height
 
         Dim HoriInd As Integer = 100
         Dim VertInd As Integer = 150
@@ -832,7 +832,6 @@ mist:
         UspT1 = HoriInd - lblPMin.Width - 10
         e.Graphics.DrawString(lblPMin.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, TimeZone - 6)
 
-        e.Graphics.Dispose()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal eventsender As System.Object, ByVal eventArgs As System.EventArgs) Handles LinkLabel1.Click
