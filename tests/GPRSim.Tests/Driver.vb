@@ -51,24 +51,23 @@ Module Driver
     End Sub
 
     ''' <summary>
-    ''' Runs action and closes each modal dialog that it opens; returns their texts, a line each:
-    ''' the message of a message box, else the dialog's title.
+    ''' Runs action and closes each modal dialog that it opens, the first by reply where one is
+    ''' given; returns their texts, a line each: the message of a message box, else the title.
     ''' </summary>
-    Function Answer(ByVal action As Action) As String
+    Function Answer(ByVal action As Action, Optional ByVal reply As Action(Of Form) = Nothing) As String
         Dim texts As String = ""
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                For Each dialog As Form In Application.OpenForms
-                    If dialog.Modal Then
-                        ' Mono's message box keeps its message in this field.
-                        Dim message = dialog.GetType().GetField("msgbox_text", Hidden)
-                        texts &= If(message Is Nothing, dialog.Text, message.GetValue(dialog)) & vbLf
-                        Shown = dialog
-                        dialog.Close()
-                        Exit For
-                    End If
-                Next
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(open) open.Modal)
+                If dialog IsNot Nothing Then
+                    ' Mono's message box keeps its message in this field.
+                    Dim message = dialog.GetType().GetField("msgbox_text", Hidden)
+                    texts &= If(message Is Nothing, dialog.Text, message.GetValue(dialog)) & vbLf
+                    Shown = dialog
+                    If reply Is Nothing Then dialog.Close() Else reply(dialog)
+                    reply = Nothing
+                End If
             End Sub
         timer.Start()
         Try
@@ -77,5 +76,16 @@ Module Driver
             timer.Dispose()
         End Try
         Return texts
+    End Function
+
+    ''' <summary>
+    ''' A reply that picks path in the open file dialog of form; Mono's dialog keeps its file name
+    ''' box and Open button in these fields.
+    ''' </summary>
+    Function Choose(ByVal form As frmSim, ByVal path As String) As Action(Of Form)
+        Return Sub(dialog)
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(form.OPD), ComboBox).Text = path
+                   CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(form.OPD), Button).PerformClick()
+               End Sub
     End Function
 End Module
