@@ -43,10 +43,18 @@ Module Driver
     End Function
 
     ''' <summary>
+    ''' Calls a non-public method of target: an event raiser such as OnClick, as input would, or
+    ''' a handler of frmSim.
+    ''' </summary>
+    Sub Raise(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        target.GetType().GetMethod(name, Hidden).Invoke(target, args)
+    End Sub
+
+    ''' <summary>
     ''' Raises a mouse event (OnMouseDown, OnMouseMove, OnMouseUp) on a control at x.
     ''' </summary>
     Sub Mouse(ByVal control As Control, ByVal name As String, ByVal x As Integer)
-        GetType(Control).GetMethod(name, Hidden).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0)})
+        Raise(control, name, New MouseEventArgs(MouseButtons.Left, 1, x, 10, 0))
         Application.DoEvents()
     End Sub
 

@@ -50,7 +50,7 @@ Public Class JobTests
     Sub LayerCountMovesTheBottomLayerBothWays()
         Using form = Open()
             Dim key As New KeyPressEventArgs("7"c)
-            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.cmbAL, {key})
+            Raise(form.cmbAL, "OnKeyPress", key)
             Assert.True(key.Handled)
 
             form.cmbAL.SelectedIndex = 4
@@ -77,6 +77,7 @@ Public Class JobTests
     Sub UnitSwitchConvertsTheLossColumnAndKeepsTheModel()
         Using form = Open()
             Dim trace As Double() = CType(Field(form, "output"), Double()).Clone()
+            Dim change = Function() trace.Zip(CType(Field(form, "output"), Double()), Function(a, b) Math.Abs(a - b)).Max()
             For round As Integer = 1 To 2
                 form.rbTan.PerformClick()
                 ' tan delta = sigma / (omega eps0 eps_r), layer 1: 0.01 S/m, epsilon 2, 750 MHz.
@@ -84,13 +85,13 @@ Public Class JobTests
                 Assert.Equal("tanδ", form.lblAlfa.Text)
                 Assert.True(form.picTan.Visible)
                 Assert.False(form.picSigma.Visible)
-                Assert.InRange(trace.Zip(CType(Field(form, "output"), Double()), Function(a, b) Math.Abs(a - b)).Max(), 0, 0.000001)
+                Assert.InRange(change(), 0, 0.000001)
 
                 form.rbSM.PerformClick()
                 Assert.Equal("0.01", form.txtDelta_1.Text)
                 Assert.Equal("Siem/m.", form.lblAlfa.Text)
                 Assert.True(form.picSigma.Visible)
-                Assert.InRange(trace.Zip(CType(Field(form, "output"), Double()), Function(a, b) Math.Abs(a - b)).Max(), 0, 0.000001)
+                Assert.InRange(change(), 0, 0.000001)
             Next
         End Using
     End Sub
@@ -176,7 +177,7 @@ Public Class JobTests
         form.ExitToolStripMenuItem.PerformClick()
         Assert.True(form.IsDisposed)
         form = Open()
-        GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {Keys.Escape})
+        Raise(form, "ProcessDialogKey", Keys.Escape)
         Assert.True(form.IsDisposed)
     End Sub
 End Class

@@ -77,7 +77,7 @@ Public Class MenuTests
             Using page As New Bitmap(1169, 827), graphics = Drawing.Graphics.FromImage(page)
                 graphics.Clear(Color.White)
                 Dim sheet As New Rectangle(0, 0, 1169, 827)
-                GetType(frmSim).GetMethod("document_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {document, New PrintPageEventArgs(graphics, sheet, sheet, document.DefaultPageSettings)})
+                Raise(form, "document_PrintPage", document, New PrintPageEventArgs(graphics, sheet, sheet, document.DefaultPageSettings))
                 Dim red As Integer = 0, traceRight As Integer = 0, table As Integer = 0
                 For x As Integer = 0 To page.Width - 1 Step 2
                     For y As Integer = 0 To page.Height - 1 Step 2
@@ -118,8 +118,7 @@ Public Class MenuTests
     <Fact>
     Sub VendorLinkFailsQuietlyWithoutShell32()
         Using form = Open()
-            Dim click = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Assert.Equal("", Answer(Sub() click.Invoke(form.LinkLabel1, {EventArgs.Empty})))
+            Assert.Equal("", Answer(Sub() Raise(form.LinkLabel1, "OnClick", EventArgs.Empty)))
             Assert.False(form.IsDisposed)
         End Using
     End Sub
