@@ -412,7 +412,7 @@ mist:
         OPD.FileName = ""
         OPD.ShowDialog()
         ' OpenNewFile stays True while loading, so the radio handlers fired by setting Checked do
-        ' not set ModeChang. It is reset at the end.
+        ' not set ModeChang. It is reset at the end and when the file is refused.
         OpenNewFile = True
         If OPD.FileName <> "" Then
 
@@ -461,6 +461,7 @@ mist:
                         ' comma, aborts the load. Values already copied stay in the boxes.
                         If word <> "siem" And word <> "tan" Then
                             MsgBox("Wrong file format!")
+                            OpenNewFile = False
                             Exit Sub
                         End If
 
@@ -636,7 +637,7 @@ mist:
         ' shows "Infinite" and is locked.
         txtR(AL).Text = "Infinite"
         txtR(AL).Enabled = False
-        Call StartProgram()
+        Call Button1_Click(sender, e)
         OpenNewFile = False
     End Sub
     Private Sub cmbAL_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles cmbAL.KeyPress

@@ -28,6 +28,13 @@ Public Class MenuTests
             Assert.False(form.txtEps_6.Enabled)
             Assert.Equal(5, Echoes(form))
             Assert.Equal(0.01, CType(Field(form, "TanD"), Single())(4), 6)
+            ' Loss tangent converts the file's model: 0.0001 S/m, epsilon 4, 500 MHz.
+            Dim trace As Double() = CType(Field(form, "output"), Double()).Clone()
+            form.rbTan.PerformClick()
+            Assert.InRange(CDbl(form.txtDelta_1.Text) / (0.0001 / (2 * Math.PI * 500000000.0 * 8.85419E-12 * 4)), 0.999, 1.001)
+            Assert.InRange(trace.Zip(CType(Field(form, "output"), Double()), Function(a, b) Math.Abs(a - b)).Max(), 0, 0.000001)
+            form.rbSM.PerformClick()
+            Assert.Equal("0.0001", form.txtDelta_1.Text)
 
             Dim file As String = Model("tan" & vbCrLf & "3,1024,1000" & vbCrLf & "1,4,0.01,0.5" & vbCrLf & "2,9,0.02,1" & vbCrLf & "3,16,0.005,0.5" & vbCrLf)
             Assert.Equal(Title, Answer(AddressOf form.OpenToolStripMenuItem.PerformClick, Choose(form, file)))
@@ -50,6 +57,9 @@ Public Class MenuTests
             IO.File.Delete(file)
             Assert.Equal("4", form.cmbAL.Text)
             Assert.Equal("750", form.txtFreq.Text)
+            ' The frequency edit still keeps each layer's loss tangent.
+            form.txtFreq.Text = "1500"
+            Assert.Equal("0.02", form.txtDelta_1.Text)
 
             form.txtDepth_1.Text = "1"
             Answer(AddressOf form.OpenToolStripMenuItem.PerformClick)
