@@ -202,7 +202,7 @@ Partial Public Class frmSim
 
         Pdf_name = Application.StartupPath & "\dielectrics.pdf"
         ' The range 1–10 matches the control arrays, indexed 0 to 10.
-        If CDbl(cmbAL.Text) > 10 Or CDbl(cmbAL.Text) < 1 Then
+        If Not IsNumeric(cmbAL.Text) OrElse CDbl(cmbAL.Text) > 10 OrElse CDbl(cmbAL.Text) < 1 Then
             MsgBox("Wrong Amount of layer Input", MsgBoxStyle.Critical, "GPRSim.net")
             Exit Sub
         End If
@@ -215,7 +215,7 @@ Partial Public Class frmSim
         For i = 1 To AL
             ' A zero permittivity would divide by zero in the loss tangent, velocity and
             ' attenuation terms.
-            If CDbl(txtEps(i).Text) = 0 Then
+            If Not IsNumeric(txtEps(i).Text) OrElse CDbl(txtEps(i).Text) = 0 Then
                 MsgBox("Wrong Eps Input for layer N: " & i, MsgBoxStyle.Critical, "GPRSim.net")
                 Exit Sub
             End If

@@ -36,7 +36,13 @@ Public Class JobTests
         Using form = Open()
             form.txtEps_2.Text = "0"
             Assert.Equal("Wrong Eps Input for layer N: 2" & vbLf, Answer(AddressOf form.Button1.PerformClick))
+            form.txtEps_2.Text = ""
+            Assert.Equal("Wrong Eps Input for layer N: 2" & vbLf, Answer(AddressOf form.Button1.PerformClick))
             form.txtEps_2.Text = "3"
+            ' Delete empties the layer count, which takes no typing.
+            form.cmbAL.Text = ""
+            Assert.Equal("Wrong Amount of layer Input" & vbLf, Answer(AddressOf form.Button1.PerformClick))
+            form.cmbAL.Text = "4"
             form.txtFreq.Text = "750abc"
             Assert.Equal("Wrong Frequency Input" & vbLf, Answer(AddressOf form.Button1.PerformClick))
             form.txtFreq.Text = "750"
