@@ -66,7 +66,7 @@ Class Complex
         End Get
 
         Set(ByVal Value As Object)
-            cplxRealPart = CDbl(Value + 0.000001)
+            cplxRealPart = CDbl(Value)
         End Set
     End Property
 
@@ -152,6 +152,7 @@ Class Complex
         ' " "     [3]
         SqReal = (((Re ^ 2 + Im ^ 2) ^ (1 / 2) + Re) / 2) ^ (1 / 2)
         SqImg = (((Re ^ 2 + Im ^ 2) ^ (1 / 2) - Re) / 2) ^ (1 / 2)
+        If Im < 0 Then SqImg = -SqImg
 
     End Function
 

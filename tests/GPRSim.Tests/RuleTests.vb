@@ -31,14 +31,17 @@ Public Class ComplexTests
 
     <Fact>
     Sub StringSetsThePartsAndTheSquareRoot()
-        Assert.Equal("3.000001+4i", Make(3, 4).ComplexString())
-        Assert.Equal(3.000001, RealPartOnly, 6)
+        Assert.Equal("3+4i", Make(3, 4).ComplexString())
+        Assert.Equal(3.0, RealPartOnly, 6)
         Assert.Equal(4.0, ImagPartOnly, 6)
         ' The square root of 3+4i is 2+i.
         Assert.Equal(2.0, SqReal, 4)
         Assert.Equal(1.0, SqImg, 4)
-        Assert.Equal("1.000001-2i", Make(1, -2).ComplexString())
-        Assert.Equal(-2.0, ImagPartOnly, 6)
+        Assert.Equal("3-4i", Make(3, -4).ComplexString())
+        Assert.Equal(-4.0, ImagPartOnly, 6)
+        ' The square root of 3-4i is 2-i.
+        Assert.Equal(2.0, SqReal, 4)
+        Assert.Equal(-1.0, SqImg, 4)
     End Sub
 End Class
 
