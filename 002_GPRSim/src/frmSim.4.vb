@@ -685,8 +685,8 @@ mist:
 
                 txtDelta(i).Enabled = True
             Next
-            txtR(AL).Text = "Infinite"
-            txtR(AL).Enabled = False
+            txtR(cmbAL.Text).Text = "Infinite"
+            txtR(cmbAL.Text).Enabled = False
         End If
         ' Unused layers are reset to 0.05 so a later larger count starts from a number.
         For i = cmbAL.Text + 1 To 10

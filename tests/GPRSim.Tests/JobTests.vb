@@ -76,6 +76,13 @@ Public Class JobTests
             Assert.Equal("0.05", form.txtDepth_6.Text)
             form.Button1.PerformClick()
             Assert.Equal(3, Echoes(form))
+
+            ' An empty frequency box does not keep the old bottom layer.
+            form.txtFreq.Text = ""
+            form.cmbAL.SelectedIndex = 2
+            Assert.Equal("Infinite", form.txtDepth_4.Text)
+            Assert.False(form.txtDepth_4.Enabled)
+            Assert.True(form.txtDepth_3.Enabled)
         End Using
     End Sub
 
