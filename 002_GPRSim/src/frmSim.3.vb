@@ -701,7 +701,7 @@ Partial Public Class frmSim
                     Next i
                     If rbSM.Checked = True Then
                         For i = 1 To AL
-                            txtDelta(i).Text = Format(TanD(i), "##0.####")
+                            txtDelta(i).Text = Format(TanD(i), "##0.#######")
                         Next i
                     End If
                 End If

@@ -113,6 +113,8 @@ Public Class JobTests
     Sub FrequencyEditKeepsTheLossTangentAndNarrowsThePulse()
         Using form = Open()
             Assert.InRange(CType(Field(form, "output"), Double())(65), 0.5, 1)
+            form.txtFreq.Text = "1000"
+            Assert.Equal("0.0013333", form.txtDelta_3.Text)
             form.txtFreq.Text = "1500"
             Assert.Equal("0.02", form.txtDelta_1.Text)
             Assert.Equal("0.002", form.txtDelta_3.Text)
