@@ -632,7 +632,7 @@ Partial Public Class frmSim
             If rbTan.Checked = True Then
                 For i = 1 To AL
                     Eps_r = Eo * Eps(i)
-                    tanArray(i) = SiemTamArray(i)
+                    tanArray(i) = SiemTamArray(i) / (FreqVal * Eps_r)
                     TanD(i) = SiemTamArray(i)
                     TanSiemArray(i) = TanD(i) / (FreqVal * Eps_r)
                     txtDelta(i).Text = Format(TanSiemArray(i), "##0.#######")

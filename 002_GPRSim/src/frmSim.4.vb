@@ -109,7 +109,7 @@ Partial Public Class frmSim
             For i = 3 To Offset - 1
                 shum = shum + output(i)
             Next i
-            Dim sr_shum As Double = shum / (Offset - 4)
+            Dim sr_shum As Double = shum / (Offset - 3)
             ' The peak is searched only from Offset on, so samples before Offset never set the
             ' vertical scale.
             For i1 = Offset To N_am - 1
@@ -708,6 +708,7 @@ mist:
         Dim tempFilePath As String
         tempFilePath = My.Computer.FileSystem.GetTempFileName()
         bmp.Save(tempFilePath)
+        bmp.Dispose()
         strFilePath = tempFilePath
         PrintDialog1.AllowSomePages = True
         PrintDialog1.ShowHelp = True
@@ -721,6 +722,7 @@ mist:
         If result = Windows.Forms.DialogResult.OK Then
             docToPrint.DefaultPageSettings.Landscape = True
             docToPrint.Print()
+            Kill(strFilePath)
         ElseIf result <> Windows.Forms.DialogResult.OK Then
             On Error Resume Next
             ' On cancel the temporary image is deleted.
@@ -832,7 +834,7 @@ mist:
         e.Graphics.DrawString(lblPM.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, VertInd - 6)
         UspT1 = HoriInd - lblPMin.Width - 10
         e.Graphics.DrawString(lblPMin.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, TimeZone - 6)
-
+        imgToPrint.Dispose()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal eventsender As System.Object, ByVal eventArgs As System.EventArgs) Handles LinkLabel1.Click
@@ -864,6 +866,8 @@ ErrHandler:
         BitBlt(theBitmapHandle, 0, 0, Me.ClientSize.Width, Me.ClientSize.Height, theGraphicsHandle, 0, 0, SRCCOPY)
         theOutputGraphics.ReleaseHdc(theGraphicsHandle)
         theGraphics.ReleaseHdc(theBitmapHandle)
+        theGraphics.Dispose()
+        theOutputGraphics.Dispose()
 
         Return theBitmap
 

@@ -74,7 +74,18 @@ Public Class MenuTests
             Dim document As PrintDocument = Field(form, "_docToPrint")
             document.PrintController = New PreviewPrintController
             Dim started As Integer = 0
-            AddHandler document.BeginPrint, Sub() started += 1
+            ' The page that PrintPage draws while the print runs, here on an A4 landscape sheet at
+            ' 100 dpi.
+            Dim page As New Bitmap(1169, 827)
+            AddHandler document.BeginPrint,
+                Sub()
+                    started += 1
+                    Using graphics = Drawing.Graphics.FromImage(page)
+                        graphics.Clear(Color.White)
+                        Dim sheet As New Rectangle(0, 0, 1169, 827)
+                        Raise(form, "document_PrintPage", document, New PrintPageEventArgs(graphics, sheet, sheet, document.DefaultPageSettings))
+                    End Using
+                End Sub
 
             Answer(AddressOf form.PrintToolStripMenuItem.PerformClick)
             Assert.False(File.Exists(Field(form, "strFilePath")))
@@ -82,12 +93,7 @@ Public Class MenuTests
 
             Answer(AddressOf form.PrintToolStripMenuItem.PerformClick, Sub(dialog) dialog.DialogResult = DialogResult.OK)
             Assert.Equal(1, started)
-
-            ' The page that PrintPage draws, here on an A4 landscape sheet at 100 dpi.
-            Using page As New Bitmap(1169, 827), graphics = Drawing.Graphics.FromImage(page)
-                graphics.Clear(Color.White)
-                Dim sheet As New Rectangle(0, 0, 1169, 827)
-                Raise(form, "document_PrintPage", document, New PrintPageEventArgs(graphics, sheet, sheet, document.DefaultPageSettings))
+            Using page
                 Dim red As Integer = 0, traceRight As Integer = 0, table As Integer = 0
                 For x As Integer = 0 To page.Width - 1 Step 2
                     For y As Integer = 0 To page.Height - 1 Step 2
@@ -104,7 +110,6 @@ Public Class MenuTests
                 Assert.InRange(red, 100, Integer.MaxValue)
                 Assert.InRange(table, 100, Integer.MaxValue)
             End Using
-            File.Delete(Field(form, "strFilePath"))
         End Using
     End Sub
 
