@@ -1,3 +1,5 @@
+Imports System.Math
+Imports VB = Microsoft.VisualBasic
 Imports System.Runtime.InteropServices.Marshal
 
 
