@@ -87,7 +87,6 @@ Class Complex
     Function ComplexString() As String
 
         Dim ComplexStringToSend As String
-        Dim TestReal As String
         ComplexStringToSend = ""
 
         Dim cplxVarType As Short
@@ -107,7 +106,6 @@ Class Complex
                     RealPartOnly = 0
                 Else
                     ComplexStringToSend = Trim(Str(RealPart))
-                    TestReal = ComplexStringToSend
                     RealPartOnly = Val(Trim(Str(RealPart)))
                 End If
         End Select

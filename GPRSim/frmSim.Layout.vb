@@ -80,11 +80,9 @@ Partial Public Class frmSim
         ' raises an error that jumps to L0, so neither the clamp nor the AL update happens.
         If txtFreq.Text < 200 Then txtFreq.Text = 200
         If txtFreq.Text > 2000 Then txtFreq.Text = 2000
-        Dim C As String
-        C = cmbAL.Text
         ' Val reads only the leading number, so "12abc" gives 12 and text with no leading number
         ' gives 0.
-        AL = Val(C)
+        AL = Val(cmbAL.Text)
 L0:
     End Sub
 
@@ -95,9 +93,7 @@ L0:
         On Error GoTo L0
         If txtFreq.Text < 200 Then txtFreq.Text = 200
         If txtFreq.Text > 2000 Then txtFreq.Text = 2000
-        Dim C As String
-        C = cmbAL.Text
-        AL = Val(C)
+        AL = Val(cmbAL.Text)
 L0:
     End Sub
 

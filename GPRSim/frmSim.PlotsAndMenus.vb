@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports System.Drawing.Printing
 Imports System.IO
-Imports System.Text
 
 
 Partial Public Class frmSim
@@ -16,7 +15,6 @@ Partial Public Class frmSim
 
 
         Dim Graph As Graphics = e.Graphics
-        Dim col As Color = Color.White
 
         Dim i, i1 As Integer
         Dim EndTime As Double
@@ -149,7 +147,6 @@ Partial Public Class frmSim
         penLightGreen.Dispose()
         penRed.Dispose()
         penLightBlack.Dispose()
-        Graph = Nothing
     End Sub
     Private Sub picFFT_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picFFT.MouseUp
         DoCursor = False
@@ -178,12 +175,10 @@ Partial Public Class frmSim
     Private Sub picFFT_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picFFT.Paint
 
         Dim Graph As Graphics = e.Graphics
-        Dim col As Color = Color.White
 
         Dim max_f1 As Double
         Dim i As Integer
 
-        Dim PixMax As Double
         Dim PixY As Integer
         Dim i1 As Integer
 
@@ -191,12 +186,9 @@ Partial Public Class frmSim
         Dim penLightGreen As New Pen(Color.LightGray)
         Dim penLightBlack As New Pen(Color.Black)
 
-        Dim Endfreq As Double
-        Dim FrewM As Double
         Dim fOsc_Unit As Double
         Dim FF_Ampl As Double
 
-        Endfreq = Samp2Time
         ' Frequency span of the plot in Hz. Example: N_am 544 and Samp2Time 512e-9 give 512 /
         ' 512e-9 / 2 = 500 MHz, so the grid lines fall every 125 MHz.
         FF_Ampl = (N_am - 32) / (Samp2Time) / 2
@@ -281,14 +273,13 @@ Partial Public Class frmSim
             ' Starts at index 1, so bin 0 neither sets the scale nor is drawn.
             For i = 1 To GG - 1
                 If FFT_Array(i) > max_f1 Then
-                    max_f1 = CDbl(FFT_Array(i))
+                    max_f1 = FFT_Array(i)
                 End If
             Next i
 
             ' The peak bin reaches the top edge. Example: height 300 and peak 60 give 5 px per
             ' unit.
-            PixMax = XPixels / max_f1
-            MyKof = PixMax
+            MyKof = XPixels / max_f1
             FFT_step = picFFT.Width / GG
             x1 = 0
             y1 = XPixels
@@ -306,7 +297,6 @@ Partial Public Class frmSim
         penLightGreen.Dispose()
         Pen_FFT.Dispose()
         penLightBlack.Dispose()
-        Graph = Nothing
     End Sub
     Private Sub rbSM_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbSM.CheckedChanged
 
@@ -425,18 +415,13 @@ mist:
             Dim St As Integer
             Dim StrText_1 As String
 
-            Dim sb As New StringBuilder
-
             fileReader = My.Computer.FileSystem.ReadAllText(FileName)
 
             ' Lines split only on CRLF; a file with LF-only line ends becomes one line and fails
             ' the first-line check.
-            Dim St_L() As String = Split(fileReader, vbCrLf)
-
-            SpLine = St_L
+            SpLine = Split(fileReader, vbCrLf)
 
             St = 1
-            Dim St_2 As Integer = 1
 
             For Each Line In SpLine
 
@@ -444,7 +429,6 @@ mist:
                 Dim word As String
                 Dim num_str As Integer = 1
                 For Each word In Numbers
-                    sb.Append(word)
                     If St = 1 Then
                         If word = "tan" Then
                             rbTan.Checked = True
@@ -475,7 +459,7 @@ mist:
                             StrText_1 = StrText.Replace(",", ".")
 
                             ' Val reads the leading number, so text such as "3 layers" gives 3.
-                            AL = CShort(Val(StrText_1))
+                            AL = Val(StrText_1)
                         End If
 
                         If num_str = 2 Then
@@ -705,11 +689,9 @@ mist:
         ' The trace is saved to a temporary image because PrintPage loads it from strFilePath.
         bmp = New Bitmap(picTime_B.Width, picTime_B.Height)
         picTime_B.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-        Dim tempFilePath As String
-        tempFilePath = My.Computer.FileSystem.GetTempFileName()
-        bmp.Save(tempFilePath)
+        strFilePath = My.Computer.FileSystem.GetTempFileName()
+        bmp.Save(strFilePath)
         bmp.Dispose()
-        strFilePath = tempFilePath
         PrintDialog1.AllowSomePages = True
         PrintDialog1.ShowHelp = True
         PrintDialog1.Document = docToPrint
@@ -734,7 +716,6 @@ mist:
     End Sub
     Private Sub document_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
         Dim Uspenie As Single
-        Dim Otstup As Integer
 
         Dim TimeZone As Integer
         Dim TopTime, YY As Integer
@@ -757,21 +738,13 @@ mist:
         TopTime = HoriInd + YY
         TimeZone = VertInd + WordHight
         e.Graphics.DrawImage(imgToPrint, HoriInd, VertInd, YY, WordHight)
-        Dim lpImage As Image
-
-        lpImage = PictureBox4.Image
         Dim lpX As Single
         Dim lpY As Single
 
 
         lpX = (Topper / 2 - PictureBox4.Width / 2)
         lpY = 50
-        e.Graphics.DrawImage(lpImage, lpX, lpY, 410, 49)
-        Otstup = (Topper / 50)
-        Dim TopTimeY, MaxLeY1 As Integer
-
-        TopTimeY = Topper - Otstup
-        MaxLeY1 = lef - Otstup
+        e.Graphics.DrawImage(PictureBox4.Image, lpX, lpY, 410, 49)
 
         ' Loss values are read from the boxes at print time. The table prints rows 1 to AL, 20
         ' units apart.

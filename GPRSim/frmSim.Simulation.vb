@@ -78,7 +78,7 @@ Partial Public Class frmSim
 
         ReDim LayerSurf(AL)
         Eo = 0.00000000000885419
-        pi = 3.141592653589793
+        pi = System.Math.PI
         Mo = 0.0000012566
         Mr = 1
         Cc = 300000000
@@ -164,10 +164,8 @@ Partial Public Class frmSim
         If IsNumeric(txtFreq.Text) AndAlso CDbl(txtFreq.Text) > 2000 Then txtFreq.Text = 2000
         Dim Siem As Double
         Dim i As Integer
-        Dim StrVal As String
         'Amount of laayers
-        StrVal = cmbAL.Text
-        AL = Val(StrVal)
+        AL = Val(cmbAL.Text)
         Call StartProgram()
         Dim Dvala As Double
         Dvala = 2.0# * System.Math.PI * Fa
@@ -189,7 +187,6 @@ Partial Public Class frmSim
         Dim i As Short
         Dim Index As Short
         Dim Frequency As Long
-        Dim Zvacka As String
         Dim Dfrek As Single
         Dim ev As Single
         Dim Zov As Single
@@ -306,7 +303,7 @@ Partial Public Class frmSim
                 End If
             Next Index
             rcn.ComplexDivide(c(0), c(1))
-            Zvacka = rcn.ComplexString
+            Call rcn.ComplexString()
             EtaArray(i) = (SqReal ^ 2 + SqImg ^ 2) ^ 0.5
         Next
         For i = 0 To AL
@@ -330,8 +327,6 @@ Partial Public Class frmSim
 
         pf(0) = 0 'First flat reflect-enhet
 
-        'Last surfase exter koff
-        EtaArray(AL) = EtaArray(AL)
         'Koff
         For i = 1 To AL
             ' This is the downward reflection at the top of layer i. With lossless air (η≈377)
@@ -379,7 +374,6 @@ Partial Public Class frmSim
         Dim Dsima As Integer
         Dim Vard As Single
         Dim Muli() As Double
-        Dim Zacka As String
         Dim TotalSample As Integer
         Dim k As Long
         Dim LayerCount As Integer = AL
@@ -428,13 +422,13 @@ Partial Public Class frmSim
         ReDim ft(LastT)
         ' The running time starts from Tp(1), so the air gap Tp(0) never adds to arrival times.
         ' TimeScale 1e10 makes one sample 0.1 ns, so 6.67 ns ceils to sample 67. TotalSample keeps
-        ' only the last, deepest arrival plus 32.
+        ' only the last, deepest arrival plus Offset.
         For i = 0 To (LastT - 1)
             TimeSum = TimeSum + Tp(i + 1)
             TimeScale_1 = TimeScale * TimeSum
             CeilTime = Decimal.Ceiling(TimeScale_1)
             ft(i) = System.Convert.ToInt32(CeilTime)
-            TotalSample = (ft(i) + 32)
+            TotalSample = (ft(i) + Offset)
         Next i
 
         'Optimum number of Ffts points.
@@ -560,7 +554,7 @@ Partial Public Class frmSim
                 End If
             Next Index
             rcn.ComplexMultiply(c(0), c(1))
-            Zacka = rcn.ComplexString
+            Call rcn.ComplexString()
 
             MultR(i) = RealPartOnly
             Muli(i) = ImagPartOnly
