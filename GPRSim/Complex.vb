@@ -70,14 +70,14 @@ Class Complex
         End Set
     End Property
 
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         cplxRealPart = 0
         cplxImaginaryPart = 0
     End Sub
 
     Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
 
     ''' <summary>

@@ -6,7 +6,7 @@ Partial Public Class frmSim
 	Private Sub frmSim_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         DoStart = True
         ItWasLoad = False
-        Dim Siem As Double
+        Dim Permittivity As Double
         Dim i As Integer
         Dim StrVal As String
         'Default value
@@ -108,15 +108,15 @@ Partial Public Class frmSim
         ItWasLoad = True
 
         'List box of calculate ,paramiters
-        Dim Dvala As Double
+        Dim Omega As Double
         ' ListBox1 shows conductivity (S/m) and ListBox2 shows the derived loss tangent σ/(ωε0εr).
-        Dvala = 2.0# * System.Math.PI * Fa
+        Omega = 2.0# * System.Math.PI * Fa
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
         For i = 0 To AL
-            Siem = Eo * Eps(i)
-            ListBox1.Items.Add(TanD(i))
-            ListBox2.Items.Add(TanD(i) / (Dvala * Siem))
+            Permittivity = Eo * Eps(i)
+            ListBox1.Items.Add(Conductivity(i))
+            ListBox2.Items.Add(Conductivity(i) / (Omega * Permittivity))
         Next
     End Sub
 
@@ -162,28 +162,28 @@ Partial Public Class frmSim
         ' non-numeric one.
         If IsNumeric(txtFreq.Text) AndAlso CDbl(txtFreq.Text) < 200 Then txtFreq.Text = 200
         If IsNumeric(txtFreq.Text) AndAlso CDbl(txtFreq.Text) > 2000 Then txtFreq.Text = 2000
-        Dim Siem As Double
+        Dim Permittivity As Double
         Dim i As Integer
         'Amount of laayers
         AL = Val(cmbAL.Text)
         Call StartProgram()
-        Dim Dvala As Double
-        Dvala = 2.0# * System.Math.PI * Fa
+        Dim Omega As Double
+        Omega = 2.0# * System.Math.PI * Fa
         ListBox1.Items.Clear()
         ListBox2.Items.Clear()
         For i = 0 To AL
-            Siem = Eo * Eps(i)
-            ListBox1.Items.Add(TanD(i))
-            ListBox2.Items.Add(TanD(i) / (Dvala * Siem))
+            Permittivity = Eo * Eps(i)
+            ListBox1.Items.Add(Conductivity(i))
+            ListBox2.Items.Add(Conductivity(i) / (Omega * Permittivity))
         Next
     End Sub
 
     Private Sub StartProgram()
         picTime_B.Refresh()
         picFFT.Refresh()
-        Dim Sima As Single
+        Dim Sigma As Single
         Dim EpsVal As Double
-        Dim Deps As Single
+        Dim Permittivity As Single
         Dim i As Short
         Dim Index As Short
         Dim Frequency As Long
@@ -195,7 +195,7 @@ Partial Public Class frmSim
         Dim tmpdob(1) As Double
         Dim Kust As Single
         Dim StrVal As String
-        Dim Tan_frek As Single
+        Dim Omega As Single
 
         Pdf_name = Application.StartupPath & "\dielectrics.pdf"
         ' The range 1–10 matches the control arrays, indexed 0 to 10.
@@ -241,7 +241,7 @@ Partial Public Class frmSim
 
         ' Layer 0 is air, with εr 1 and no loss.
         Eps(0) = 1
-        TanD(0) = 0
+        Conductivity(0) = 0
         ' Thickness text
         For i = 0 To AL - 1
             'it depends on komma or punct
@@ -249,25 +249,25 @@ Partial Public Class frmSim
             StrVal = StrText.Replace(",", ".")
             ThicknArray(i) = Val(StrVal)
         Next
-        'Define constanta where Tan_Frek
-        Tan_frek = 2 * pi * Fa
+        'Define constanta where Omega
+        Omega = 2 * pi * Fa
         For i = 0 To AL
-            Sima = TanD(i)
-            Deps = Eo * Eps(i)
-            ' Dfrek is (σ/(ωε))², with TanD used as conductivity σ in S/m. Ao is then the
+            Sigma = Conductivity(i)
+            Permittivity = Eo * Eps(i)
+            ' Dfrek is (σ/(ωε))², with Conductivity σ in S/m. Ao is then the
             ' attenuation constant ω·√(μ0·ε)·√((√(1+Dfrek)−1)/2) in Np/m. A lossless layer (σ=0)
             ' gives Ao=0.
-            Dfrek = (Sima / (Tan_frek * Deps)) ^ 2
+            Dfrek = (Sigma / (Omega * Permittivity)) ^ 2
             ev = ((1 + Dfrek) ^ 0.5) - 1
             Zov = (ev / 2) ^ 0.5
-            Zvov = ((Eps(i) * Mo * Eo) ^ 0.5) * Tan_frek
+            Zvov = ((Eps(i) * Mo * Eo) ^ 0.5) * Omega
             Ao(i) = Zvov * Zov
             ' This is the same term with +1 inside the root, which gives the phase constant Bo. Mr
             ' is left out here, so μ is always μ0.
-            Dfrek = (Sima / (Tan_frek * Deps)) ^ 2
+            Dfrek = (Sigma / (Omega * Permittivity)) ^ 2
             ev = ((1 + Dfrek) ^ 0.5) + 1
             Zov = (ev / 2) ^ 0.5
-            Zvov = ((Eps(i) * Mo * Eo) ^ 0.5) * Tan_frek
+            Zvov = ((Eps(i) * Mo * Eo) ^ 0.5) * Omega
             Bo(i) = Zvov * Zov
         Next
         'Define Attent on metr
@@ -281,17 +281,17 @@ Partial Public Class frmSim
 
         For i = 0 To AL
             tmpZ1(0) = 0
-            StrText = TanD(i)
+            StrText = Conductivity(i)
             StrVal = StrText.Replace(",", ".")
             tmpZ1(1) = Val(StrVal)
 
             StrText = txtEps(i).Text
             StrVal = StrText.Replace(",", ".")
             EpsVal = Val(StrVal)
-            ' The numerator pair is (0, ωμ) and the denominator pair is (TanD, ωε). EtaArray keeps
+            ' The numerator pair is (0, ωμ) and the denominator pair is (σ, ωε). EtaArray keeps
             ' the magnitude of SqReal/SqImg read after the division.
-            tmpdob(0) = Tan_frek * (Mr * Mo)
-            tmpdob(1) = Tan_frek * (Eo * EpsVal)
+            tmpdob(0) = Omega * (Mr * Mo)
+            tmpdob(1) = Omega * (Eo * EpsVal)
 
             For Index = 0 To 1
                 'Assigning data values to function parameters
@@ -355,7 +355,7 @@ Partial Public Class frmSim
     Private Sub CalculateVelKoff()
         '12 Reduce Velocity in metr/nanosec
         'Reduce Time for two way run(Tp))
-        Dim Help As Double
+        Dim Attenuation As Double
         Dim TimeScale_1 As Decimal
         Dim forcefft() As Double
         Dim j() As Double
@@ -388,7 +388,7 @@ Partial Public Class frmSim
         Dim TimeSum As Double
         Dim Ns As Long
         Dim Transmission As Double
-        Dim FirstTan As Double
+        Dim ReturnTransmission As Double
         Dim VelReduceArray(LayerCount) As Single
         Dim Surattv As Double
 
@@ -453,8 +453,8 @@ Partial Public Class frmSim
         ReDim composite(N_am)
 
         Transmission = 1
-        Help = 1
-        FirstTan = 1
+        Attenuation = 1
+        ReturnTransmission = 1
         Surfase = pf(1)
         ' The surface echo is placed at sample Offset (32), so the pulse centred there has room
         ' before it.
@@ -464,10 +464,10 @@ Partial Public Class frmSim
         ' transmissions and all layer attenuations above it. It lands at Offset plus its arrival
         ' sample.
         For i = 1 To (AL - 1)
-            Help = (Help * ar(i - 1))
+            Attenuation = (Attenuation * ar(i - 1))
             Transmission = (Transmission * tf(i))
-            FirstTan = (FirstTan * tr(i))
-            LayerSurf(i) = (pf(i + 1) * Transmission * Help * FirstTan)
+            ReturnTransmission = (ReturnTransmission * tr(i))
+            LayerSurf(i) = (pf(i + 1) * Transmission * Attenuation * ReturnTransmission)
             Erg = Offset + ft(i - 1)
             composite(Erg) = LayerSurf(i)
         Next i
@@ -598,13 +598,13 @@ Partial Public Class frmSim
     End Sub
 
     Private Sub UppdateConductivity()
-        Dim Eps_r As Double
+        Dim Permittivity As Double
         Dim ErrorInput As Boolean
         Dim i As Integer
         Dim strat As String
-        Dim FreqVal As Double
+        Dim Omega As Double
 
-        FreqVal = 2.0# * System.Math.PI * Fa
+        Omega = 2.0# * System.Math.PI * Fa
         'Get layer number
         strat = cmbAL.Text
         AL = Val(strat)
@@ -616,26 +616,26 @@ Partial Public Class frmSim
             If rbSM.Checked = True Then
 
                 For i = 1 To AL
-                    Eps_r = Eo * Eps(i)
+                    Permittivity = Eo * Eps(i)
                     tanArray(i) = TanSiemArray(i)
-                    TanD(i) = FreqVal * tanArray(i) * Eps_r
-                    txtDelta(i).Text = Format(TanD(i), "##0.#######")
-                    SiemTamArray(i) = TanD(i)
+                    Conductivity(i) = Omega * tanArray(i) * Permittivity
+                    txtDelta(i).Text = Format(Conductivity(i), "##0.#######")
+                    SiemTamArray(i) = Conductivity(i)
                 Next i
             End If
             If rbTan.Checked = True Then
                 For i = 1 To AL
-                    Eps_r = Eo * Eps(i)
-                    tanArray(i) = SiemTamArray(i) / (FreqVal * Eps_r)
-                    TanD(i) = SiemTamArray(i)
-                    TanSiemArray(i) = TanD(i) / (FreqVal * Eps_r)
+                    Permittivity = Eo * Eps(i)
+                    tanArray(i) = SiemTamArray(i) / (Omega * Permittivity)
+                    Conductivity(i) = SiemTamArray(i)
+                    TanSiemArray(i) = Conductivity(i) / (Omega * Permittivity)
                     txtDelta(i).Text = Format(TanSiemArray(i), "##0.#######")
                 Next i
             End If
             ModeChang = False
             Exit Sub
         End If
-        ' After this block TanD always holds conductivity and tanArray always holds the loss
+        ' After this block Conductivity always holds σ in S/m and tanArray always holds the loss
         ' tangent, whichever unit the boxes show.
         If ModeChang = False Then
             If rbSM.Checked = True Then
@@ -643,22 +643,22 @@ Partial Public Class frmSim
                     'it depends on komma or punct
                     StrText = txtDelta(i).Text
                     strat = StrText.Replace(",", ".")
-                    TanD(i) = Val(strat)
-                    SiemTamArray(i) = TanD(i)
+                    Conductivity(i) = Val(strat)
+                    SiemTamArray(i) = Conductivity(i)
                 Next i
                 For i = 1 To AL
-                    Eps_r = Eo * Eps(i)
-                    tanArray(i) = (TanD(i)) / (FreqVal * Eps_r)
+                    Permittivity = Eo * Eps(i)
+                    tanArray(i) = (Conductivity(i)) / (Omega * Permittivity)
                 Next i
             End If
             If rbTan.Checked = True Then
                 For i = 1 To AL
-                    Eps_r = Eo * Eps(i)
+                    Permittivity = Eo * Eps(i)
                     'it depends on komma or punct
                     StrText = txtDelta(i).Text
                     strat = StrText.Replace(",", ".")
                     tanArray(i) = (Val(strat))
-                    TanD(i) = tanArray(i) * FreqVal * Eps_r
+                    Conductivity(i) = tanArray(i) * Omega * Permittivity
                     TanSiemArray(i) = tanArray(i)
                 Next i
             End If
@@ -667,13 +667,13 @@ Partial Public Class frmSim
 
 
 	Private Sub txtFreq_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtFreq.TextChanged
-        Dim Eps_r As Double
+        Dim Permittivity As Double
         Dim i As Integer
         Dim StrVal As String
-        Dim SimFr As Double
+        Dim Omega As Double
         ' The loss tangent stays fixed and conductivity is recomputed for the new frequency. Only
         ' the S/m view updates its boxes.
-        SimFr = 2.0# * System.Math.PI * Fa
+        Omega = 2.0# * System.Math.PI * Fa
         Fr_change = True
         If OpenNewFile Then Exit Sub
         ' Any error jumps to clearing Fr_change. The normal path falls through to the same line.
@@ -682,20 +682,20 @@ Partial Public Class frmSim
             If IsNumeric(txtFreq.Text) Then
                 If TanArrayExist Then
                     Fa = Val(txtFreq.Text) * 1000000.0#
-                    SimFr = 2.0# * System.Math.PI * Fa
+                    Omega = 2.0# * System.Math.PI * Fa
                     'Get layer number
                     StrText = cmbAL.Text
                     StrVal = StrText.Replace(",", ".")
                     AL = Val(StrVal)
                     ReDim NoSimARray(AL)
                     For i = 1 To AL
-                        Eps_r = Eo * Eps(i)
-                        TanD(i) = (SimFr * tanArray(i) * Eps_r)
-                        NoSimARray(i) = TanD(i) / (SimFr * Eps_r)
+                        Permittivity = Eo * Eps(i)
+                        Conductivity(i) = (Omega * tanArray(i) * Permittivity)
+                        NoSimARray(i) = Conductivity(i) / (Omega * Permittivity)
                     Next i
                     If rbSM.Checked = True Then
                         For i = 1 To AL
-                            txtDelta(i).Text = Format(TanD(i), "##0.#######")
+                            txtDelta(i).Text = Format(Conductivity(i), "##0.#######")
                         Next i
                     End If
                 End If

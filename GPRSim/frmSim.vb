@@ -127,7 +127,7 @@ Partial Public Class frmSim
     Dim Ao(11) As Double
     Dim Bo(11) As Double
     Dim Eps(11) As Single
-    Dim TanD(11) As Single
+    Dim Conductivity(11) As Single
     Dim AttentArray(11) As Single ' затухание по всем средам
     Dim EtaArray(11) As Single
     Dim VelArray(11) As Single

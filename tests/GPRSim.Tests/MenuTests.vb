@@ -27,7 +27,7 @@ Public Class MenuTests
             Assert.True(form.txtEps_5.Enabled)
             Assert.False(form.txtEps_6.Enabled)
             Assert.Equal(5, Echoes(form))
-            Assert.Equal(0.01, CType(Field(form, "TanD"), Single())(4), 6)
+            Assert.Equal(0.01, CType(Field(form, "Conductivity"), Single())(4), 6)
             ' Loss tangent converts the file's model: 0.0001 S/m, epsilon 4, 500 MHz.
             Dim trace As Double() = CType(Field(form, "output"), Double()).Clone()
             form.rbTan.PerformClick()
@@ -45,7 +45,7 @@ Public Class MenuTests
             Assert.False(form.txtEps_4.Enabled)
             Assert.Equal(3, Echoes(form))
             ' sigma = tan delta x omega x eps0 x eps_r at 1000 MHz
-            Assert.Equal(0.01 * 2 * Math.PI * 1000000000.0 * 8.85419E-12 * 4, CType(Field(form, "TanD"), Single())(1), 6)
+            Assert.Equal(0.01 * 2 * Math.PI * 1000000000.0 * 8.85419E-12 * 4, CType(Field(form, "Conductivity"), Single())(1), 6)
         End Using
     End Sub
 

@@ -111,7 +111,7 @@ Public Class ModelTests
             form.Button1.PerformClick()
             ' sigma = tan delta x omega x eps0 x eps_r
             Dim sigma As Double = 0.05 * 2 * Math.PI * 750000000.0 * 8.85419E-12 * 2
-            Assert.Equal(sigma, CType(Field(form, "TanD"), Single())(1), 6)
+            Assert.Equal(sigma, CType(Field(form, "Conductivity"), Single())(1), 6)
             form.rbSM.PerformClick()
             Assert.Equal(sigma, CDbl(form.txtDelta_1.Text), 6)
         End Using
