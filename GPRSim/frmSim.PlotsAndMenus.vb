@@ -21,15 +21,14 @@ Partial Public Class frmSim
         Dim y As Double
 
         Dim penRed As New Pen(Color.Red)
-        Dim penLightGreen As New Pen(Color.LightGray)
+        Dim penLightGray As New Pen(Color.LightGray)
         Dim penLightBlack As New Pen(Color.Black)
 
-        ' XPixels holds the box height and YPixels its width; they are used that way below.
-        Dim XPixels As Integer = picTime_B.Height
-        Dim YPixels As Integer = picTime_B.Width
+        Dim YPixels As Integer = picTime_B.Height
+        Dim XPixels As Integer = picTime_B.Width
 
-        Dim m_dUnitsPerPixelsX As Single = YPixels / 4
-        Dim m_dUnitsPerPixelsY As Single = XPixels / 4
+        Dim m_dUnitsPerPixelsX As Single = XPixels / 4
+        Dim m_dUnitsPerPixelsY As Single = YPixels / 4
 
         ' A quarter of the full trace span in ns before zoom. Example: Samp2Time 100e-9 gives 25.
         ' With XScaleKoff 2 the labels read 12.50, 25.00, 37.50 and the end reads 50.00.
@@ -41,19 +40,19 @@ Partial Public Class frmSim
         Dim y2 As Single
 
         If DoCursorT = True Then
-            Graph.DrawLine(penLightBlack, MouseT, 0, MouseT, XPixels)
+            Graph.DrawLine(penLightBlack, MouseT, 0, MouseT, YPixels)
             Dim GetT As Double
             ' Cursor pixel as a fraction of the width, times the zoomed span, in ns. Example: x
             ' 200 of 400, Samp2Time 100e-9, zoom 1 reads 50.0 nS.
-            GetT = (MouseT * (Samp2Time / XScaleKoff / YPixels) * 10 ^ 9)
+            GetT = (MouseT * (Samp2Time / XScaleKoff / XPixels) * 10 ^ 9)
             Time.Text = " Time : " + Format$(GetT, "###.0") + "nS"
         End If
 
         For i = 1 To 3
             x1 = CInt(m_dUnitsPerPixelsX * i)
             y1 = CInt(m_dUnitsPerPixelsY * i)
-            Graph.DrawLine(penLightGreen, x1, 0, x1, XPixels)
-            Graph.DrawLine(penLightGreen, 0, y1, YPixels, y1)
+            Graph.DrawLine(penLightGray, x1, 0, x1, YPixels)
+            Graph.DrawLine(penLightGray, 0, y1, XPixels, y1)
         Next i
 
      
@@ -144,7 +143,7 @@ Partial Public Class frmSim
 
         End If
 
-        penLightGreen.Dispose()
+        penLightGray.Dispose()
         penRed.Dispose()
         penLightBlack.Dispose()
     End Sub
@@ -183,7 +182,7 @@ Partial Public Class frmSim
         Dim i1 As Integer
 
         Dim Pen_FFT As New Pen(Color.Blue)
-        Dim penLightGreen As New Pen(Color.LightGray)
+        Dim penLightGray As New Pen(Color.LightGray)
         Dim penLightBlack As New Pen(Color.Black)
 
         Dim fOsc_Unit As Double
@@ -194,11 +193,11 @@ Partial Public Class frmSim
         FF_Ampl = (N_am - 32) / (Samp2Time) / 2
         fOsc_Unit = FF_Ampl / 4
 
-        Dim XPixels As Integer = picFFT.Height
-        Dim YPixels As Integer = picFFT.Width
+        Dim YPixels As Integer = picFFT.Height
+        Dim XPixels As Integer = picFFT.Width
 
-        Dim m_dUnitsPerPixelsX As Single = YPixels / 4
-        Dim m_dUnitsPerPixelsY As Single = XPixels / 4
+        Dim m_dUnitsPerPixelsX As Single = XPixels / 4
+        Dim m_dUnitsPerPixelsY As Single = YPixels / 4
 
         Dim x1 As Single
         Dim y1 As Single
@@ -208,16 +207,16 @@ Partial Public Class frmSim
         For i1 = 1 To 3
             x1 = CInt(m_dUnitsPerPixelsX * i1)
             y1 = CInt(m_dUnitsPerPixelsY * i1)
-            Graph.DrawLine(penLightGreen, x1, 0, x1, XPixels)
-            Graph.DrawLine(penLightGreen, 0, y1, YPixels, y1)
+            Graph.DrawLine(penLightGray, x1, 0, x1, YPixels)
+            Graph.DrawLine(penLightGray, 0, y1, XPixels, y1)
         Next i1
 
         If DoCursor = True Then
-            Graph.DrawLine(penLightBlack, MouseX, 0, MouseX, XPixels)
+            Graph.DrawLine(penLightBlack, MouseX, 0, MouseX, YPixels)
             Dim GetT As Double
             ' Cursor pixel as a fraction of the width, times the span, in MHz. Example: x 200 of
             ' 400 at a 500 MHz span reads 250.0 MHz.
-            GetT = (MouseX * (FF_Ampl / YPixels) * (10 ^ (-6)))
+            GetT = (MouseX * (FF_Ampl / XPixels) * (10 ^ (-6)))
             FFT.Text = " Freq : " + Format$(GetT, "###.0") + "MHz"
         End If
 
@@ -279,13 +278,13 @@ Partial Public Class frmSim
 
             ' The peak bin reaches the top edge. Example: height 300 and peak 60 give 5 px per
             ' unit.
-            MyKof = XPixels / max_f1
+            MyKof = YPixels / max_f1
             FFT_step = picFFT.Width / GG
             x1 = 0
-            y1 = XPixels
+            y1 = YPixels
             For i1 = 1 To GG
                 x2 = i1 * FFT_step
-                PixY = CInt(XPixels - FFT_Array(i1) * MyKof)
+                PixY = CInt(YPixels - FFT_Array(i1) * MyKof)
                 y2 = PixY
                 Graph.DrawLine(Pen_FFT, x1, y1, x2, y2)
                 x1 = x2
@@ -294,7 +293,7 @@ Partial Public Class frmSim
 
 
         End If
-        penLightGreen.Dispose()
+        penLightGray.Dispose()
         Pen_FFT.Dispose()
         penLightBlack.Dispose()
     End Sub
@@ -715,34 +714,34 @@ mist:
 
     End Sub
     Private Sub document_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles docToPrint.PrintPage
-        Dim Uspenie As Single
+        Dim TickStep As Single
 
-        Dim TimeZone As Integer
-        Dim TopTime, YY As Integer
-        Dim WordHight As Integer
+        Dim ImageBottom As Integer
+        Dim TableLeft, ImageWidth As Integer
+        Dim ImageHeight As Integer
 
         Dim imgToPrint As Drawing.Image = Drawing.Image.FromFile(strFilePath)
-        Dim lef As Long
-        Dim Topper As Long
+        Dim PageHeight As Long
+        Dim PageWidth As Long
         ' Landscape page bounds (Mono leaves PrintableArea empty). Example: an 1100 x 850 page gives
         ' an 800 wide, 550 high trace at (100, 150), and the layer table starts at x 900.
-        Topper = PaperSett.Bounds.Width
-        lef = PaperSett.Bounds.Height
+        PageWidth = PaperSett.Bounds.Width
+        PageHeight = PaperSett.Bounds.Height
 
         Dim HoriInd As Integer = 100
         Dim VertInd As Integer = 150
 
-        YY = Topper - HoriInd * 3
+        ImageWidth = PageWidth - HoriInd * 3
 
-        WordHight = lef - VertInd * 2
-        TopTime = HoriInd + YY
-        TimeZone = VertInd + WordHight
-        e.Graphics.DrawImage(imgToPrint, HoriInd, VertInd, YY, WordHight)
+        ImageHeight = PageHeight - VertInd * 2
+        TableLeft = HoriInd + ImageWidth
+        ImageBottom = VertInd + ImageHeight
+        e.Graphics.DrawImage(imgToPrint, HoriInd, VertInd, ImageWidth, ImageHeight)
         Dim lpX As Single
         Dim lpY As Single
 
 
-        lpX = (Topper / 2 - PictureBox4.Width / 2)
+        lpX = (PageWidth / 2 - PictureBox4.Width / 2)
         lpY = 50
         e.Graphics.DrawImage(PictureBox4.Image, lpX, lpY, 410, 49)
 
@@ -760,53 +759,53 @@ mist:
         ShowTG(9) = Val(txtDelta_9.Text)
         ShowTG(10) = Val(txtDelta_10.Text)
 
-        Dim Vopros As Integer = VertInd + 20
+        Dim RowTop As Integer = VertInd + 20
 
         For i As Integer = 1 To AL
 
-            e.Graphics.DrawString(Eps(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 20, Vopros)
-            e.Graphics.DrawString(ShowTG(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 60, Vopros)
-            e.Graphics.DrawString(ThicknArray(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 120, Vopros)
-            Vopros = Vopros + 20
+            e.Graphics.DrawString(Eps(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 20, RowTop)
+            e.Graphics.DrawString(ShowTG(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 60, RowTop)
+            e.Graphics.DrawString(ThicknArray(i), New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 120, RowTop)
+            RowTop = RowTop + 20
         Next
 
 
-        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TopTime + 20, VertInd + 15, TopTime + 150, VertInd + 15)
-        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TopTime + 55, VertInd + 20, TopTime + 55, Vopros)
-        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TopTime + 115, VertInd + 20, TopTime + 115, Vopros)
-        e.Graphics.DrawString("MHz", New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 20, VertInd)
-        e.Graphics.DrawString(lblAlfa.Text, New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 60, VertInd)
-        e.Graphics.DrawString("m", New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 120, VertInd)
+        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TableLeft + 20, VertInd + 15, TableLeft + 150, VertInd + 15)
+        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TableLeft + 55, VertInd + 20, TableLeft + 55, RowTop)
+        e.Graphics.DrawLine(New Pen(Color.Black, 0.005), TableLeft + 115, VertInd + 20, TableLeft + 115, RowTop)
+        e.Graphics.DrawString("MHz", New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 20, VertInd)
+        e.Graphics.DrawString(lblAlfa.Text, New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 60, VertInd)
+        e.Graphics.DrawString("m", New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 120, VertInd)
 
 
-        e.Graphics.DrawString("Frequency (MHz): " & txtFreq.Text, New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TopTime + 20, Vopros + 60)
+        e.Graphics.DrawString("Frequency (MHz): " & txtFreq.Text, New Font("Ariel", 10, FontStyle.Regular), Brushes.Black, TableLeft + 20, RowTop + 60)
         ' Quarter-width ticks take their texts from the screen time labels, so printing needs a
         ' prior paint.
-        Uspenie = (YY / 4)
-        Dim UspT1, UspT2, UspT3, UspT4, UspTitle As Single
-        UspT1 = HoriInd + Uspenie - lblT_1.Width / 2
-        UspT2 = HoriInd + Uspenie * 2 - lblT_2.Width / 2
-        UspT3 = HoriInd + Uspenie * 3 - lblT_3.Width / 2
-        UspT4 = HoriInd + Uspenie * 4 - lblT_4.Width / 2
-        UspTitle = HoriInd + YY / 2 - Label18.Width / 2
+        TickStep = (ImageWidth / 4)
+        Dim TextLeft1, TextLeft2, TextLeft3, TextLeft4, TitleLeft As Single
+        TextLeft1 = HoriInd + TickStep - lblT_1.Width / 2
+        TextLeft2 = HoriInd + TickStep * 2 - lblT_2.Width / 2
+        TextLeft3 = HoriInd + TickStep * 3 - lblT_3.Width / 2
+        TextLeft4 = HoriInd + TickStep * 4 - lblT_4.Width / 2
+        TitleLeft = HoriInd + ImageWidth / 2 - Label18.Width / 2
 
-        e.Graphics.DrawString(lblT_1.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, TimeZone + 10)
-        e.Graphics.DrawString(lblT_2.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT2, TimeZone + 10)
-        e.Graphics.DrawString(lblT_3.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT3, TimeZone + 10)
-        e.Graphics.DrawString(lblT_4.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT4, TimeZone + 10)
+        e.Graphics.DrawString(lblT_1.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft1, ImageBottom + 10)
+        e.Graphics.DrawString(lblT_2.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft2, ImageBottom + 10)
+        e.Graphics.DrawString(lblT_3.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft3, ImageBottom + 10)
+        e.Graphics.DrawString(lblT_4.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft4, ImageBottom + 10)
 
-        e.Graphics.DrawString("Time nS", New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspTitle, TimeZone + 25)
-        Dim Uspen As Single
-        Uspen = WordHight / 2 + VertInd - 6
-        e.Graphics.DrawString("0", New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, HoriInd - 15, Uspen)
+        e.Graphics.DrawString("Time nS", New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TitleLeft, ImageBottom + 25)
+        Dim ZeroTop As Single
+        ZeroTop = ImageHeight / 2 + VertInd - 6
+        e.Graphics.DrawString("0", New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, HoriInd - 15, ZeroTop)
         ' The peak labels are copied from the screen and right-aligned just left of the image
         ' using the label widths.
         lblPM.Text = lblMtime.Text
         lblPMin.Text = lblMinTime.Text
-        UspT1 = HoriInd - lblPM.Width - 10
-        e.Graphics.DrawString(lblPM.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, VertInd - 6)
-        UspT1 = HoriInd - lblPMin.Width - 10
-        e.Graphics.DrawString(lblPMin.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, UspT1, TimeZone - 6)
+        TextLeft1 = HoriInd - lblPM.Width - 10
+        e.Graphics.DrawString(lblPM.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft1, VertInd - 6)
+        TextLeft1 = HoriInd - lblPMin.Width - 10
+        e.Graphics.DrawString(lblPMin.Text, New Font("Ariel", 12, FontStyle.Regular), Brushes.Black, TextLeft1, ImageBottom - 6)
         imgToPrint.Dispose()
     End Sub
 
