@@ -449,7 +449,7 @@ Partial Public Class frmSim
         Samp2Time = (Time1 * N_am)
 
         ' Offset+ft must stay below N_am. This holds because ft grows with depth and N_am is at
-        ' least 1.5×(last ft+32).
+        ' least 1.5×(last ft+Offset).
         ReDim composite(N_am)
 
         Transmission = 1
